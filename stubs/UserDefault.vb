@@ -1,9 +1,11 @@
-' Stand-in for the 2D engine, which cannot be had: GDI+ on a Form in place of DirectX.
+' Stand-in for the 2D engine (not to be had): GDI+ on a Form, not DirectX.
 Namespace UserDefault
 Class cUserDefault
     Public MYMK2DDRAW As New MKDRAW, MYMK2DANIM As New MKANIM, GetDirectX2DForm As New Form
     Private Taste%
     Sub ShowDirectX2DForm()
+        ' Mono at times drops Escape's KeyPress.
+        AddHandler GetDirectX2DForm.KeyDown, Sub(s, e) Taste = e.KeyValue
         AddHandler GetDirectX2DForm.KeyPress, Sub(s, e) Taste = AscW(e.KeyChar)
         GetDirectX2DForm.Show()
     End Sub
@@ -42,7 +44,6 @@ Class MKDRAW
         Threading.Thread.Sleep(1000 \ Fps)
     End Sub
     Sub LöscheBild(Nr%, A As Boolean)
-        Bilder(Nr).Dispose()
         Bilder.Remove(Nr)
     End Sub
     Sub DeAktiviere(F As Form, A As Boolean, B As Boolean)
