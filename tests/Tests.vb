@@ -1,4 +1,4 @@
-' The job: keys sent with xdotool, (60,60) sampled, Escape must end the loop.
+' The job with real keys: both frames shown, Escape alone ends it.
 Module Tests
     Function Main() As Integer
         Dim Bild As New Bitmap("Sprite.BMP"), Gesehen As New List(Of Color), Takte = 0
