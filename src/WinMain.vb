@@ -35,9 +35,9 @@ Module WinMain
 
         Do
 
-            ' Escape (ASCII 27) only sets the flag; the rest of this pass still draws before the
+            ' Escape only sets the flag; the rest of this pass still draws before the
             ' loop exits.
-            If MYUSER.GetKeyAsci = 27 Then QUIT = True
+            If MYUSER.GetKeyAsci = Keys.Escape Then QUIT = True
 
 
             MYUSER.MYMK2DDRAW.BeginSynchronisation()
